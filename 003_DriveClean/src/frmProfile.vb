@@ -4,7 +4,7 @@ Imports System.IO.File
 Imports System.IO.DriveInfo
 
 
-Public Class frmOptions
+Public Class frmProfile
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         'Shows to your settings and closes the form
@@ -230,6 +230,26 @@ Public Class frmOptions
     End Sub
 
     Private Sub MoveUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUp.Click
+        'Move the selected drive one place up the wipe order
+        MoveSelectedDrive(-1)
+    End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        'Move the selected drive one place down the wipe order
+        MoveSelectedDrive(1)
+    End Sub
+
+    Private Sub MoveSelectedDrive(ByVal offset As Integer)
+        Dim index As Integer = SelectedDriveListBox.SelectedIndex
+
+        ' Nothing moves without a selection, or past either end of the list.
+        If index < 0 OrElse index + offset < 0 OrElse index + offset >= SelectedDriveListBox.Items.Count Then
+            Exit Sub
+        End If
+
+        Dim drive As Object = SelectedDriveListBox.Items(index)
+        SelectedDriveListBox.Items.RemoveAt(index)
+        SelectedDriveListBox.Items.Insert(index + offset, drive)
+        SelectedDriveListBox.SelectedIndex = index + offset
     End Sub
 End Class
