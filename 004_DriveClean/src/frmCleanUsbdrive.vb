@@ -3,7 +3,7 @@ Public Class frmCleanUsbdrive
     ''' <summary>
     ''' CleanDrive
     ''' </summary>
-    Private Sub CleanDrive(ByVal strPathStart As String)
+    Public Sub CleanDrive(ByVal strPathStart As String)
         Dim strFile As String
         Dim strFolders As String
         ' An error on one file is ignored so the remaining files are still processed.

@@ -19,6 +19,45 @@ Public Class frmMain
         ShowPart(New frmProfile)
     End Sub
 
+    ''' <summary>
+    ''' The profile clean: after frmConfirm's ten seconds, every other program is ended, and each
+    ''' drive of the profile is shredded in its order, then the computer is shut down if set.
+    ''' A Demo key runs none of it, as it keeps Clean Whole Drive's button off.
+    ''' </summary>
+    Private Sub cmdCleanProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCleanProfile.Click
+        If My.Settings.ProductkeyValide = "Demo" OrElse frmConfirm.ShowDialog(Me) = DialogResult.Cancel Then
+            Exit Sub
+        End If
+
+        KillProcesses()
+        For Each drive As String In Split(My.Settings.ListOfSelectedDrives, ",")
+            If drive <> "" Then
+                lbStatus.Text = "Cleaning " & drive & ": " & CalcFiles(drive, True) & " files"
+                Application.DoEvents()
+                frmCleanUsbdrive.CleanDrive(drive)
+            End If
+        Next
+
+        If My.Settings.TurnOnShutDown Then
+            Dim action As String = ""
+            Select Case My.Settings.ShutDownType
+                Case "1"
+                    action = "-s"
+                Case "2"
+                    action = "-r"
+                Case "3"
+                    action = "-l"
+                Case "4"
+                    action = "-s -f"
+                Case "5"
+                    action = "-l -f"
+                Case "6"
+                    action = "-r -f"
+            End Select
+            Process.Start("shutdown", action & " -t " & My.Settings.ShutDownWaitTime)
+        End If
+    End Sub
+
     Private Sub cmdCleanDrive_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCleanDrive.Click
         ShowPart(New frmCleanUsbdrive)
     End Sub
