@@ -9,23 +9,23 @@ Public Class frmMain
     ''' <summary>
     ''' Each part opens as a new dialog, so it reads the settings afresh every time.
     ''' </summary>
-    Private Sub ShowPart(ByVal part As Form)
+    Private Function ShowPart(ByVal part As Form) As DialogResult
         Using part
-            part.ShowDialog(Me)
+            Return part.ShowDialog(Me)
         End Using
-    End Sub
+    End Function
 
     Private Sub cmdProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProfile.Click
         ShowPart(New frmProfile)
     End Sub
 
     ''' <summary>
-    ''' The profile clean: after frmConfirm's ten seconds, every other program is ended, and each
+    ''' The profile clean: unless frmConfirm is cancelled, every other program is ended, and each
     ''' drive of the profile is shredded in its order, then the computer is shut down if set.
     ''' A Demo key runs none of it, as it keeps Clean Whole Drive's button off.
     ''' </summary>
     Private Sub cmdCleanProfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCleanProfile.Click
-        If My.Settings.ProductkeyValide = "Demo" OrElse frmConfirm.ShowDialog(Me) = DialogResult.Cancel Then
+        If My.Settings.ProductkeyValide = "Demo" OrElse ShowPart(New frmConfirm) = DialogResult.Cancel Then
             Exit Sub
         End If
 
