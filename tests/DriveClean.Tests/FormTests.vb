@@ -1,21 +1,40 @@
 Imports System.Security.Principal
-Imports System.Threading
 
 Public Class FormTests
     Inherits UiTest
 
     <Fact>
     Public Sub NonAdministratorGetsTheMessageAndTheStartIsCancelled()
-        Dim user As IPrincipal = Thread.CurrentPrincipal
-        Thread.CurrentPrincipal = New GenericPrincipal(New GenericIdentity("guest"), New String() {})
+        Dim user As IPrincipal = Threading.Thread.CurrentPrincipal
+        Threading.Thread.CurrentPrincipal = New GenericPrincipal(New GenericIdentity("guest"), New String() {})
         Try
             Dim cancel As Object = Nothing
             Dim texts = Messages(Sub() cancel = UserOSCheck())
             Assert.True(CBool(cancel))
             Assert.Contains("not aport of the Administrators Group", Assert.Single(texts))
         Finally
-            Thread.CurrentPrincipal = user
+            Threading.Thread.CurrentPrincipal = user
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowOpensEachPart()
+        Settings.RunFirst = False
+        Dim main = Shown(Of frmMain)()
+        Dim opened As New List(Of String)
+        Using answer As New Timer With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each part In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+                                            opened.Add(part.GetType().Name)
+                                            part.Close()
+                                        Next
+                                    End Sub
+            answer.Start()
+            For Each button In {main.cmdProfile, main.cmdCleanDrive, main.cmdOptions, main.cmdProductKey, main.cmdAbout}
+                button.PerformClick()
+            Next
+        End Using
+        Assert.Equal({"frmProfile", "frmCleanUsbdrive", "frmOptions", "frmProductKey", "frmAbout"}, opened)
     End Sub
 
     <Fact>

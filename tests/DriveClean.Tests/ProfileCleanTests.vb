@@ -4,6 +4,8 @@ Public Class ProfileCleanTests
     Private ReadOnly shutdownLog As String = Environment.GetEnvironmentVariable("HOME") & "/shutdown.log"
 
     Private Function MainWindow() As frmMain
+        ' The shutdown that runs must be the stand-in, never the machine's own.
+        Assert.EndsWith("/stubs/bin", Environment.GetEnvironmentVariable("PATH").Split(":"c).First(Function(d) File.Exists(d & "/shutdown")))
         File.Delete(shutdownLog)
         Settings.RunFirst = False
         Settings.ListOfSelectedDrives = "/mnt/dc2,,/mnt/dc1"
