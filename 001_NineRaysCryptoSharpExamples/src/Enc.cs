@@ -142,10 +142,20 @@ namespace NineRays.CryptoSharp.Examples
 			fa.Create(fileName + defExt, cipher, CsComponents.CreateComponent(Crypto.CompressorZip), hash, Crypto.ContainerStorage, 0, null);
 
 			// Perform encryption.
-			if (dir)
-				EncryptDir(fa.Directory("\\"), this.fileName);
-			else
-				EncryptFile(fa.Directory("\\"), this.fileName);
+			try
+			{
+				if (dir)
+					EncryptDir(fa.Directory("\\"), this.fileName);
+				else
+					EncryptFile(fa.Directory("\\"), this.fileName);
+			}
+			catch
+			{
+				// A failed encryption closes the container and leaves none behind; the original stays.
+				fa.Close();
+				File.Delete(fileName + defExt);
+				throw;
+			}
 
 			// Cleanup.
 			fa.Close();
@@ -158,17 +168,17 @@ namespace NineRays.CryptoSharp.Examples
 		{
 			// Encrypt file to encrypted directory.
 			// Prepare.
-			FileStream inf = File.OpenRead(fname);
+			using FileStream inf = File.OpenRead(fname);
 			// Get encrypted stream and write to it.
 			IEncryptedFile ef = edir.File(Path.GetFileName(fname));
-			Stream outf = ef.Create();
+			using Stream outf = ef.Create();
 			long leftToWrite = inf.Length;
 			while (leftToWrite > 0)
 			{
 				// The chunk size is at most the 64 KB buffer, so the cast to int cannot overflow;
 				// e.g. 150000 bytes go as 65536, 65536, 18928.
 				int nread = (int)Math.Min(leftToWrite, buf.Length);
-				inf.Read(buf, 0, nread);
+				inf.ReadExactly(buf, 0, nread);
 				outf.Write(buf, 0, nread);
 				leftToWrite -= nread;
 			}
@@ -228,15 +238,16 @@ namespace NineRays.CryptoSharp.Examples
         {
             // Decrypt file.
             // Prepare.
-            FileStream outf = File.Create(fname);
-            Stream inf = efile.OpenRead();
+            using FileStream outf = File.Create(fname);
+            using Stream inf = efile.OpenRead();
             long leftToWrite = efile.Length;
             while (leftToWrite > 0)
             {
                 // Bytes left come from the entry's stored length, not from the stream, so at most
-                // the buffer size is cast to int.
+                // the buffer size is cast to int. A read may give fewer bytes than asked: read on
+                // until the chunk is whole.
                 int nread = (int)Math.Min(leftToWrite, buf.Length);
-                inf.Read(buf, 0, nread);
+                inf.ReadExactly(buf, 0, nread);
                 outf.Write(buf, 0, nread);
                 leftToWrite -= nread;
             }

@@ -88,11 +88,12 @@ class DirHash
                         Path.GetFileName(file), fileSize);
                     Console.WriteLine(encoder.Encode(hash, 0, hash.Length));
                 }
-                catch (Exception)
+                catch (Exception e)
                 {
                     // Closing here returns the hashing stream to a usable state after a failed
-                    // file, so the next file starts clean; the file is skipped with no output.
+                    // file, so the next file starts clean; the file is listed with its error.
                     hashStream.Close();
+                    Console.WriteLine("{0}\t{1}", Path.GetFileName(file), e.Message);
                     continue;
                 }
                 finally

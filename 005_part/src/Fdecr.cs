@@ -55,23 +55,33 @@ class FDecr
 			String outputFile = args[1].Substring(0, args[1].Length-ext.Length);
 
 			//Prepare the encrypted input file for reading and create the output file for writing.
-			FileStream inf = File.OpenRead (args[1]);
+			using FileStream inf = File.OpenRead (args[1]);
 			outf = File.Create (outputFile);
 
-			//Decrypt the data using the selected cipher and key.
-			//The decrypted data is passed to WriteDataCallback, which writes it to the output file.
-			((IDecryptor)cipher).Init(new PutDataCallback(WriteDataCallback));
-			byte [] Buffer = new byte [65536];	//64KB
-			long left = inf.Length;
-			while (left > 0)
+			try
 			{
-				// The cast cannot overflow because size never exceeds 65536.
-				int size = (int) Math.Min (left, Buffer.Length);
-				inf.Read (Buffer, 0, size);
-				((IDecryptor)cipher).Decrypt (Buffer, 0, size);
-				left -= size;
+				//Decrypt the data using the selected cipher and key.
+				//The decrypted data is passed to WriteDataCallback, which writes it to the output file.
+				((IDecryptor)cipher).Init(new PutDataCallback(WriteDataCallback));
+				byte [] Buffer = new byte [65536];	//64KB
+				long left = inf.Length;
+				while (left > 0)
+				{
+					// The cast cannot overflow because size never exceeds 65536.
+					int size = (int) Math.Min (left, Buffer.Length);
+					inf.ReadExactly (Buffer, 0, size);
+					((IDecryptor)cipher).Decrypt (Buffer, 0, size);
+					left -= size;
+				}
+				((IDecryptor)cipher).Done();
 			}
-			((IDecryptor)cipher).Done();
+			catch
+			{
+				// A failed decryption (a wrong password, damaged data) leaves no partial output.
+				outf.Close();
+				File.Delete (outputFile);
+				throw;
+			}
 
 			inf.Close();
 			// Closed only after Done, because Done can still pass final data to WriteDataCallback.

@@ -66,34 +66,45 @@ class FEncr
         return;
       }
 
-      FileStream inf = File.OpenRead(args[1]);
+      using FileStream inf = File.OpenRead(args[1]);
       // File.Create overwrites any existing file with the added extension.
       outf = File.Create(args[1] + ".enc");
 
-      // Convert our coded password to a good passphrase.
-
-      ((ICipherParams)barf).Key =
-          Crypto.ConvertPassword(args[0], hash, null);
-
-      // Initialize the barf encrypt/compress callback.
-      // Add PKZip (Deflate) compression to the barf.
-
-      ((IEncryptor)barf).Init(CsComponents.CreateComponent(Crypto.CompressorZip),
-hash, 0, new PutDataCallback(WriteDataCallback));
-
-      byte[] buffer = new byte[65536];  // encrypt in chunks.
-      long n = inf.Length;
-      while (n > 0)
+      try
       {
-        // Math.Min keeps each chunk within the buffer and the int range; a 150000-byte file goes
-        // in chunks of 65536, 65536 and 18928.
-        int bytesread = (int)Math.Min(n, buffer.Length);
-        inf.Read(buffer, 0, bytesread);
-        ((IEncryptor)barf).Encrypt(buffer, 0, bytesread);
-        n -= bytesread;
+        // Convert our coded password to a good passphrase.
+
+        ((ICipherParams)barf).Key =
+            Crypto.ConvertPassword(args[0], hash, null);
+
+        // Initialize the barf encrypt/compress callback.
+        // Add PKZip (Deflate) compression to the barf.
+
+        ((IEncryptor)barf).Init(CsComponents.CreateComponent(Crypto.CompressorZip),
+  hash, 0, new PutDataCallback(WriteDataCallback));
+
+        byte[] buffer = new byte[65536];  // encrypt in chunks.
+        long n = inf.Length;
+        while (n > 0)
+        {
+          // Math.Min keeps each chunk within the buffer and the int range; a 150000-byte file goes
+          // in chunks of 65536, 65536 and 18928.
+          int bytesread = (int)Math.Min(n, buffer.Length);
+          inf.ReadExactly(buffer, 0, bytesread);
+          ((IEncryptor)barf).Encrypt(buffer, 0, bytesread);
+          n -= bytesread;
+        }
+
+        ((IEncryptor)barf).Done();
+      }
+      catch
+      {
+        // A failed encryption leaves no partial output; the original is kept.
+        outf.Close();
+        File.Delete(args[1] + ".enc");
+        throw;
       }
 
-      ((IEncryptor)barf).Done();
       inf.Close();
       // Done may still push final bytes through the callback, so the output stream stays open
       // until after it and is closed before the original is shredded.

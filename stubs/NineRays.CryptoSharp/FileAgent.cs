@@ -175,7 +175,18 @@ namespace NineRays.CryptoSharp
         /// <summary>A stream whose bytes become this file's entry when it is closed.</summary>
         public Stream Create() => new EntryStream(this);
 
-        public Stream OpenRead() => new MemoryStream(Data, false);
+        /// <summary>The file's bytes as a container stream gives them: no read crosses a 4 KB block.</summary>
+        public Stream OpenRead() => new BlockStream(Data);
+
+        private sealed class BlockStream : MemoryStream
+        {
+            internal BlockStream(byte[] data) : base(data, false)
+            {
+            }
+
+            public override int Read(byte[] buffer, int offset, int count) =>
+                base.Read(buffer, offset, (int)System.Math.Min(count, 4096 - Position % 4096));
+        }
 
         private sealed class EntryStream : MemoryStream
         {
