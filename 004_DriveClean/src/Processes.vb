@@ -18,7 +18,7 @@ Module Processes
                 Case "testkill.vshost", "services", "winlogon"
                 Case "System", "svchost", "System Idle Process"
                 Case "alg", "svhost", "csrss"
-                Case "smss", "lsass"
+                Case "smss", "lsass", "wininit"
                 Case Else
                     ' Failures such as access denied or an already exited process are ignored so
                     ' the loop goes on.

@@ -21,6 +21,7 @@ Module RegWork
                 ' Passing False makes a missing value no error, so True comes back even if nothing
                 ' was registered.
                 regKey.DeleteValue(AppName, False)
+                regKey.Close()
                 Return True
             Else
 
@@ -28,6 +29,7 @@ Module RegWork
 
                 regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
                 regKey.DeleteValue(AppName, False)
+                regKey.Close()
                 Return True
             End If
         Catch ex As Exception
@@ -54,12 +56,14 @@ Module RegWork
 
                 ' An existing value of the same name is overwritten.
                 regKey.SetValue(AppName, AppPath, RegistryValueKind.String)
+                regKey.Close()
                 Return True
             Else
 
                 newkey = Registry.CurrentUser
                 regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
                 regKey.SetValue(AppName, AppPath, RegistryValueKind.String)
+                regKey.Close()
                 Return True
             End If
         Catch ex As Exception

@@ -23,8 +23,14 @@ Public Class ProfileCleanTests
         ' KillProcesses ends every process it sees: here, in the tests' own PID namespace, there is
         ' none but this one.
         Assert.Equal({Process.GetCurrentProcess().Id}, Process.GetProcesses().Select(Function(p) p.Id))
+        ' Windows' own processes are spared: here a program named as its session init process.
+        Dim wininit As String = Environment.GetEnvironmentVariable("HOME") & "/wininit"
+        File.Copy("/bin/sleep", wininit, True)
+        Dim system As Process = Process.Start(wininit, "60")
 
         main.cmdCleanProfile.PerformClick()
+        Assert.False(system.WaitForExit(1000))
+        system.Kill()
         Assert.All(drives, Sub(d) Assert.Empty(Entries(d)))
         Assert.Equal("Cleaning /mnt/dc1: 3 files", main.lbStatus.Text)
         Dim waited = Stopwatch.StartNew()
