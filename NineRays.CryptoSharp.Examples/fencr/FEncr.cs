@@ -41,8 +41,8 @@ class FEncr
 
       // Create the Blowfish cipher.
 
-      object barf = CsComponents.CreateComponent(Crypto.CipherBlowfish);
-      if (barf == null)
+      object cipher = CsComponents.CreateComponent(Crypto.CipherBlowfish);
+      if (cipher == null)
       {
         Console.WriteLine("\nRequired Blowfish cipher not found.\n");
         return;
@@ -74,13 +74,13 @@ class FEncr
       {
         // Convert our coded password to a good passphrase.
 
-        ((ICipherParams)barf).Key =
+        ((ICipherParams)cipher).Key =
             Crypto.ConvertPassword(args[0], hash, null);
 
-        // Initialize the barf encrypt/compress callback.
-        // Add PKZip (Deflate) compression to the barf.
+        // Initialize the cipher encrypt/compress callback.
+        // Add PKZip (Deflate) compression to the cipher.
 
-        ((IEncryptor)barf).Init(CsComponents.CreateComponent(Crypto.CompressorZip),
+        ((IEncryptor)cipher).Init(CsComponents.CreateComponent(Crypto.CompressorZip),
   hash, 0, new PutDataCallback(WriteDataCallback));
 
         byte[] buffer = new byte[65536];  // encrypt in chunks.
@@ -91,11 +91,11 @@ class FEncr
           // in chunks of 65536, 65536 and 18928.
           int bytesread = (int)Math.Min(n, buffer.Length);
           inf.ReadExactly(buffer, 0, bytesread);
-          ((IEncryptor)barf).Encrypt(buffer, 0, bytesread);
+          ((IEncryptor)cipher).Encrypt(buffer, 0, bytesread);
           n -= bytesread;
         }
 
-        ((IEncryptor)barf).Done();
+        ((IEncryptor)cipher).Done();
       }
       catch
       {
