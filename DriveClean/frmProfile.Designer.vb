@@ -36,7 +36,7 @@ Partial Class frmProfile
         Me.RemoveDrivefromList = New System.Windows.Forms.Button
         Me.Passes = New System.Windows.Forms.GroupBox
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.MoveDown = New System.Windows.Forms.Button
         Me.MoveUp = New System.Windows.Forms.Button
         Me.Label3 = New System.Windows.Forms.Label
         Me.cbDebugMode = New System.Windows.Forms.CheckBox
@@ -165,7 +165,7 @@ Partial Class frmProfile
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.Button1)
+        Me.GroupBox1.Controls.Add(Me.MoveDown)
         Me.GroupBox1.Controls.Add(Me.MoveUp)
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.DriveListBox)
@@ -180,14 +180,14 @@ Partial Class frmProfile
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Add drive to list"
         '
-        'Button1
+        'MoveDown
         '
-        Me.Button1.Location = New System.Drawing.Point(349, 128)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(51, 23)
-        Me.Button1.TabIndex = 14
-        Me.Button1.Text = "Down"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.MoveDown.Location = New System.Drawing.Point(349, 128)
+        Me.MoveDown.Name = "MoveDown"
+        Me.MoveDown.Size = New System.Drawing.Size(51, 23)
+        Me.MoveDown.TabIndex = 14
+        Me.MoveDown.Text = "Down"
+        Me.MoveDown.UseVisualStyleBackColor = True
         '
         'MoveUp
         '
@@ -227,7 +227,7 @@ Partial Class frmProfile
         Me.Label4.TabIndex = 15
         Me.Label4.Text = "Note: Debug Mode will disable the ably to Shredd " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Files on your computer. "
         '
-        'frmOptions
+        'frmProfile
         '
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -242,7 +242,7 @@ Partial Class frmProfile
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmOptions"
+        Me.Name = "frmProfile"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Dialog1"
@@ -269,7 +269,7 @@ Partial Class frmProfile
     Friend WithEvents RemoveDrivefromList As System.Windows.Forms.Button
     Friend WithEvents Passes As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents MoveDown As System.Windows.Forms.Button
     Friend WithEvents MoveUp As System.Windows.Forms.Button
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cbDebugMode As System.Windows.Forms.CheckBox

@@ -53,7 +53,7 @@ Public Class frmProfile
 
     End Sub
 
-    Private Sub frmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProfile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Clear the Lists
         DriveListBox.Items.Clear()
         ' ReadingSettings appends to both lists, so they must be empty first.
@@ -234,7 +234,7 @@ Public Class frmProfile
         MoveSelectedDrive(-1)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub MoveDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDown.Click
         'Move the selected drive one place down the wipe order
         MoveSelectedDrive(1)
     End Sub

@@ -113,8 +113,8 @@ Public Class FormTests
         profile.MoveUp.PerformClick()
         profile.MoveUp.PerformClick()
         Assert.Equal({"/mnt/dc2", "/mnt/dc1"}, profile.SelectedDriveListBox.Items.Cast(Of String))
-        profile.Button1.PerformClick()
-        profile.Button1.PerformClick()
+        profile.MoveDown.PerformClick()
+        profile.MoveDown.PerformClick()
         Assert.Equal({"/mnt/dc1", "/mnt/dc2"}, profile.SelectedDriveListBox.Items.Cast(Of String))
         profile.MoveUp.PerformClick()
         profile.numberOfPasses.Value = 3
