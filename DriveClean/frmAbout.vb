@@ -1,6 +1,6 @@
 Partial Public NotInheritable Class frmAbout
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the form.
         Dim applicationTitle As String
         ' If the assembly has no Title, the title falls back to the assembly name without its
