@@ -10,13 +10,11 @@ Module RegWork
     Public Function StartUpUnInstall(ByVal AppName As String, ByVal InstallToLocalMachine As Boolean) As Boolean
         Try
             Dim regKey As RegistryKey
-            Dim newkey As RegistryKey
 
             If InstallToLocalMachine Then
-                newkey = Registry.LocalMachine
                 ' OpenSubKey returns Nothing if the key is missing. The next call then throws, and
                 ' the function returns False.
-                regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
+                regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
 
                 ' Passing False makes a missing value no error, so True comes back even if nothing
                 ' was registered.
@@ -25,9 +23,7 @@ Module RegWork
                 Return True
             Else
 
-                newkey = Registry.CurrentUser
-
-                regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
+                regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
                 regKey.DeleteValue(AppName, False)
                 regKey.Close()
                 Return True
@@ -47,12 +43,10 @@ Module RegWork
         AppPath = """" & AppPath & """"
         Try
             Dim regKey As RegistryKey
-            Dim newkey As RegistryKey
 
 
             If InstallToLocalMachine Then
-                newkey = Registry.LocalMachine
-                regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
+                regKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
 
                 ' An existing value of the same name is overwritten.
                 regKey.SetValue(AppName, AppPath, RegistryValueKind.String)
@@ -60,8 +54,7 @@ Module RegWork
                 Return True
             Else
 
-                newkey = Registry.CurrentUser
-                regKey = newkey.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
+                regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.SetValue)
                 regKey.SetValue(AppName, AppPath, RegistryValueKind.String)
                 regKey.Close()
                 Return True

@@ -39,8 +39,6 @@ Public Class frmCleanUsbdrive
 
     Private Sub shedder(ByVal FilePath As String)
         Dim sh As NineRays.CryptoSharp.IShredder = New NineRays.CryptoSharp.WinShredder()
-        Dim arrPath As Array
-        arrPath = Split(FilePath, "\")
         sh.NumberOfPasses() = My.Settings.NumberOfPasses
         Try
             ' In debug mode no file is shredded, so the folder deletes later fail and the tree

@@ -108,7 +108,7 @@ Public Class frmProfile
                     If listOfSelectedDrives = "" Then
                         listOfSelectedDrives = SelectedDriveListBox.Items(x).ToString
                     Else
-                        listOfSelectedDrives = listOfSelectedDrives + "," + CStr(SelectedDriveListBox.Items(x).ToString)
+                        listOfSelectedDrives = listOfSelectedDrives + "," + SelectedDriveListBox.Items(x).ToString
                     End If
 
                 Next
@@ -129,7 +129,7 @@ Public Class frmProfile
             End If
 
             'Save the settings
-            My.Settings.ListOfDrives = listOfDrives.ToString
+            My.Settings.ListOfDrives = listOfDrives
             My.Settings.ListOfSelectedDrives = listOfSelectedDrives
             My.Settings.NumberOfPasses = Convert.ToInt32(numberOfPasses.Value)
             My.Settings.DebugMode = cbDebugMode.Checked
