@@ -63,14 +63,14 @@ class FDecr
 				//Decrypt the data using the selected cipher and key.
 				//The decrypted data is passed to WriteDataCallback, which writes it to the output file.
 				((IDecryptor)cipher).Init(new PutDataCallback(WriteDataCallback));
-				byte [] Buffer = new byte [65536];	//64KB
+				byte [] buffer = new byte [65536];	//64KB
 				long left = inf.Length;
 				while (left > 0)
 				{
 					// The cast cannot overflow because size never exceeds 65536.
-					int size = (int) Math.Min (left, Buffer.Length);
-					inf.ReadExactly (Buffer, 0, size);
-					((IDecryptor)cipher).Decrypt (Buffer, 0, size);
+					int size = (int) Math.Min (left, buffer.Length);
+					inf.ReadExactly (buffer, 0, size);
+					((IDecryptor)cipher).Decrypt (buffer, 0, size);
 					left -= size;
 				}
 				((IDecryptor)cipher).Done();
